@@ -23,9 +23,9 @@ Public Class SettingsForm
             My.Application.Info.Version.Revision
         VersionLabel.Text = cAppName
 
-        ' Set before the checkbox is loaded so the CheckedChanged handler skips the first change
-        ' it sees, which is the one this load raises.
-        bInitStart = True
+        ' Set before the checkbox is loaded so the CheckedChanged handler skips the change this
+        ' load raises, when it raises one.
+        bInitStart = (StoreToDoItemsCheckBox.Checked <> My.Settings.StoreToDoItems)
 
         StoreToDoItemsCheckBox.Checked = My.Settings.StoreToDoItems
 

@@ -27,7 +27,7 @@ Namespace TWIntegration
             MyBase.New
             ' At this point MyBase.Url is still unset, so the setter's local-address check does
             ' nothing on this first assignment.
-            Me.Url = My.MySettings.Default.TaskOL2007_TWIntegration_TWOutlook
+            Me.Url = My.Settings.TaskOL2007_TWIntegration_TWOutlook
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' Setting UseDefaultCredentials through the shadowed property marks it explicit,
