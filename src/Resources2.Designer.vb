@@ -109,4 +109,22 @@ Friend Module Resources2
             Return ResourceManager.GetString("OptionsMenuText", resourceCulture)
         End Get
     End Property
+
+    Friend ReadOnly Property NoCredentialsMessage() As String
+        Get
+            Return ResourceManager.GetString("NoCredentialsMessage", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property SyncDoneMessage() As String
+        Get
+            Return ResourceManager.GetString("SyncDoneMessage", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property SyncFailedMessage() As String
+        Get
+            Return ResourceManager.GetString("SyncFailedMessage", resourceCulture)
+        End Get
+    End Property
 End Module

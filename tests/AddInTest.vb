@@ -2,6 +2,7 @@ Imports System.Collections.Generic
 Imports System.Linq
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
+Imports System.Threading
 Imports Outlook = Microsoft.Office.Interop.Outlook
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -14,12 +15,13 @@ Public MustInherit Class AddInTest
     Implements IDisposable
 
     Protected ReadOnly Outlook As New Outlook.Application()
-    Protected ReadOnly AddIn As New ThisAddIn()
+    Protected ReadOnly AddIn As ThisAddIn
 
     Protected Sub New()
+        UseServiceStandIn()
         ' A new Outlook process starts with no add-in set.
         GetType(Globals).GetField("globalThisAddIn", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, Nothing)
-        MySettings.Default.Reset()
+        AddIn = New ThisAddIn()
         AddIn.Application = Outlook
         AddIn.ThisAddIn_Startup(AddIn, EventArgs.Empty)
     End Sub
@@ -65,7 +67,7 @@ Public MustInherit Class AddInTest
         Dim seen As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim done As Integer = 0
         Dim failure As ExceptionDispatchInfo = Nothing
-        Dim timer As New Timer() With {.Interval = 20}
+        Dim timer As New System.Windows.Forms.Timer() With {.Interval = 20}
         AddHandler timer.Tick, Sub()
                                    Dim shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso Not seen.Contains(f))
                                    If shown Is Nothing Then Return

@@ -7,9 +7,13 @@ Public Class OptionsTests
         Assert.True(AddIn.TrayIcon.Visible)
         Assert.Equal(Resources2.OptionsMenuText, AddIn.TrayIcon.ContextMenuStrip.Items(0).Text)
         Assert.Throws(Of NotSupportedException)(Sub() Globals.ThisAddIn = AddIn)
+        Assert.True(AddIn.SyncTimer.Enabled)
+        Assert.Equal(60 * 60000, AddIn.SyncTimer.Interval)
+        Assert.Equal(Resources2.NoCredentialsMessage, AddIn.strLastMsg)
 
         AddIn.ThisAddIn_Shutdown(AddIn, EventArgs.Empty)
         Assert.False(AddIn.TrayIcon.Visible)
+        Assert.False(AddIn.SyncTimer.Enabled)
     End Sub
 
     <Fact>
@@ -28,6 +32,7 @@ Public Class OptionsTests
                         Assert.NotNull(form.LogoPictureBox.Image)
                         form.CancelButton.PerformClick()
                     End Sub)
+        Assert.Equal(180 * 60000, AddIn.SyncTimer.Interval)
     End Sub
 
     <Fact>
@@ -59,6 +64,7 @@ Public Class OptionsTests
         Assert.Equal(tw1, MySettings.Default.TW1)
         Assert.NotEqual(tw1, Convert.ToBase64String(AddIn.ឬ("secret")))
         Assert.Equal(tw1 & MySettings.Default.TW2, MySettings.Default.TW3)
+        Assert.Equal(120 * 60000, AddIn.SyncTimer.Interval)
         WithOptions(Sub(form)
                         Assert.Equal(2, form.SyncFreqComboBox.SelectedIndex)
                         Assert.False(form.AlertsCheckBox.Checked)
@@ -77,6 +83,7 @@ Public Class OptionsTests
         MySettings.Default.Reload()
         Assert.Equal("", MySettings.Default.TW1)
         Assert.Equal(1, MySettings.Default.SyncFreqMins)
+        Assert.Equal(60 * 60000, AddIn.SyncTimer.Interval)
     End Sub
 
     <Fact>

@@ -1,0 +1,62 @@
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Threading
+Imports System.Windows.Forms
+Imports System.Xml.Linq
+
+''' <summary>The task service stand-in, run in the tests' process at the address of the tests' app.config.</summary>
+Friend Module ServiceStandIn
+
+    Private ReadOnly DataFile As String = Path.Combine(Path.GetTempPath(), "TaskOL2007.Tests.tasks.xml")
+    Private started As Boolean
+
+    ''' <summary>
+    ''' A new user's settings, with the service's address pointing at the stand-in, on a UI thread like
+    ''' Outlook's, where the service's answers come back.
+    ''' </summary>
+    Friend Sub UseServiceStandIn()
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        ' A new user's settings (Mono's Reset() may bring back the saved ones).
+        With MySettings.Default
+            .StoreToDoItems = False
+            .SyncFreqMins = 1
+            .TW1 = ""
+            .TW2 = ""
+            .TW3 = ""
+            .Alerts = True
+            .Save()
+        End With
+        MySettings.Default("TaskOL2007_TWIntegration_TWOutlook") = "http://localhost:8732/TWOutlook.asmx"
+    End Sub
+
+    ''' <summary>Gives the service this data, and starts it the first time.</summary>
+    Friend Sub Serve(ByVal data As XElement)
+        data.Save(DataFile)
+        If started Then Return
+        started = True
+        Dim service As New Thread(Sub() TWOutlookService.Serve("http://localhost:8732/", DataFile)) With {.IsBackground = True}
+        service.Start()
+        For attempt As Integer = 1 To 100
+            Try
+                Using client As New TcpClient("localhost", 8732)
+                    Return
+                End Using
+            Catch ex As SocketException
+                Thread.Sleep(50)
+            End Try
+        Next
+    End Sub
+
+    Friend ReadOnly Property TwoUsers As XElement
+        Get
+            Return <TWOutlook>
+                       <User ID="demo" PWD="secret"/>
+                       <User ID="other" PWD="secret"/>
+                       <Task User="demo" ID="1" Subject="report" DueDate="2027-01-05" Notes="to the head"/>
+                       <Task User="demo" ID="2" Subject="call" DueDate="2027-01-12" Notes=""/>
+                       <Task User="other" ID="3" Subject="meeting" DueDate="2027-01-20" Notes=""/>
+                   </TWOutlook>
+        End Get
+    End Property
+
+End Module
