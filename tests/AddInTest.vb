@@ -26,7 +26,7 @@ Public MustInherit Class AddInTest
         AddIn.ThisAddIn_Startup(AddIn, EventArgs.Empty)
     End Sub
 
-    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+    Public Sub Dispose() Implements IDisposable.Dispose
         AddIn.ThisAddIn_Shutdown(AddIn, EventArgs.Empty)
     End Sub
 

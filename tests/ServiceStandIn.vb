@@ -47,6 +47,15 @@ Friend Module ServiceStandIn
         Next
     End Sub
 
+    ''' <summary>Lets the UI thread take the service's answer, until answered or 20 seconds have passed.</summary>
+    Friend Sub WaitForAnswer(ByVal answered As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(20)
+        Do While Not answered() AndAlso Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
     Friend ReadOnly Property TwoUsers As XElement
         Get
             Return <TWOutlook>

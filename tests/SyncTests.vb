@@ -1,4 +1,3 @@
-Imports System.Threading
 Imports System.Xml.Linq
 
 Public Class SyncTests
@@ -20,11 +19,7 @@ Public Class SyncTests
     End Sub
 
     Private Sub WaitForSync()
-        Dim until As Date = Now.AddSeconds(20)
-        Do While AddIn.strLastMsg = "" AndAlso Now < until
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
+        WaitForAnswer(Function() AddIn.strLastMsg <> "")
     End Sub
 
     <Fact>

@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports System.Data
-Imports System.Threading
 Imports System.Web.Services.Protocols
 Imports TaskOL2007.TWIntegration
 
@@ -16,11 +15,7 @@ Public Class TWOutlookTests
         AddHandler service.SyncTasksToDoCompleted, Sub(sender, e) completed = e
         service.SyncTasksToDoAsync("demo", password)
         If cancel Then service.CancelAsync(Nothing)
-        Dim until As Date = Now.AddSeconds(20)
-        Do While completed Is Nothing AndAlso Now < until
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
+        WaitForAnswer(Function() completed IsNot Nothing)
         Return completed
     End Function
 
