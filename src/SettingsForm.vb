@@ -6,7 +6,7 @@ Public Class SettingsForm
 
     Public Property Dismissed() As Boolean
         Get
-            Return False
+            Return fCancel
         End Get
         Set(ByVal Value As Boolean)
             fCancel = Value

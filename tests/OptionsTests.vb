@@ -79,6 +79,7 @@ Public Class OptionsTests
                         form.SecondKeyTextBox.Text = "secret"
                         form.SyncFreqComboBox.SelectedIndex = 0
                         form.CancelButton.PerformClick()
+                        Assert.True(form.Dismissed)
                     End Sub)
         MySettings.Default.Reload()
         Assert.Equal("", MySettings.Default.TW1)
