@@ -4,9 +4,11 @@ Imports System.Threading
 Imports System.Windows.Forms
 Imports System.Xml.Linq
 
-''' <summary>The task service stand-in, run in the tests' process at the address of the tests' app.config.</summary>
+''' <summary>The task service stand-in, run in the tests' process on its own port.</summary>
 Friend Module ServiceStandIn
 
+    Private Const Port As Integer = 8732
+    Private ReadOnly Prefix As String = "http://localhost:" & Port & "/"
     Private ReadOnly DataFile As String = Path.Combine(Path.GetTempPath(), "TaskOL2007.Tests.tasks.xml")
     Private started As Boolean
 
@@ -26,7 +28,7 @@ Friend Module ServiceStandIn
             .Alerts = True
             .Save()
         End With
-        MySettings.Default("TaskOL2007_TWIntegration_TWOutlook") = "http://localhost:8732/TWOutlook.asmx"
+        MySettings.Default("TaskOL2007_TWIntegration_TWOutlook") = Prefix & "TWOutlook.asmx"
     End Sub
 
     ''' <summary>Gives the service this data, and starts it the first time.</summary>
@@ -34,11 +36,11 @@ Friend Module ServiceStandIn
         data.Save(DataFile)
         If started Then Return
         started = True
-        Dim service As New Thread(Sub() TWOutlookService.Serve("http://localhost:8732/", DataFile)) With {.IsBackground = True}
+        Dim service As New Thread(Sub() TWOutlookService.Serve(Prefix, DataFile)) With {.IsBackground = True}
         service.Start()
         For attempt As Integer = 1 To 100
             Try
-                Using client As New TcpClient("localhost", 8732)
+                Using client As New TcpClient("localhost", Port)
                     Return
                 End Using
             Catch ex As SocketException
