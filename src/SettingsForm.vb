@@ -16,12 +16,11 @@ Public Class SettingsForm
     Private Sub SettingsForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         InfoLabel.Text = Resources2.ag
-        Dim cAppName As String = Resources2.គ & _
+        VersionLabel.Text = Resources2.គ & _
             My.Application.Info.Version.Major & "." & _
             My.Application.Info.Version.Minor & "." & _
             My.Application.Info.Version.Build & Resources2.ង & _
             My.Application.Info.Version.Revision
-        VersionLabel.Text = cAppName
 
         ' Set before the checkbox is loaded so the CheckedChanged handler skips the change this
         ' load raises, when it raises one.
