@@ -34,10 +34,10 @@ Partial Class SettingsForm
         Me.StoreNoteLabel = New System.Windows.Forms.Label()
         Me.SaveButton = New System.Windows.Forms.Button()
         Me.CancelButton = New System.Windows.Forms.Button()
-        Me.FirstKeyLabel = New System.Windows.Forms.Label()
-        Me.FirstKeyTextBox = New System.Windows.Forms.TextBox()
-        Me.SecondKeyTextBox = New System.Windows.Forms.TextBox()
-        Me.SecondKeyLabel = New System.Windows.Forms.Label()
+        Me.UserNameLabel = New System.Windows.Forms.Label()
+        Me.UserNameTextBox = New System.Windows.Forms.TextBox()
+        Me.PasswordTextBox = New System.Windows.Forms.TextBox()
+        Me.PasswordLabel = New System.Windows.Forms.Label()
         Me.SyncFreqLabel = New System.Windows.Forms.Label()
         Me.SyncFreqComboBox = New System.Windows.Forms.ComboBox()
         Me.ResetButton = New System.Windows.Forms.Button()
@@ -152,38 +152,38 @@ Partial Class SettingsForm
         Me.CancelButton.Text = "បោះបង់"
         Me.CancelButton.UseVisualStyleBackColor = True
         '
-        'FirstKeyLabel
+        'UserNameLabel
         '
-        Me.FirstKeyLabel.Location = New System.Drawing.Point(12, 130)
-        Me.FirstKeyLabel.Name = "FirstKeyLabel"
-        Me.FirstKeyLabel.Size = New System.Drawing.Size(228, 15)
-        Me.FirstKeyLabel.TabIndex = 11
-        Me.FirstKeyLabel.Text = "ឈ្មោះអ្នកប្រើប្រាស់ Teamworks"
+        Me.UserNameLabel.Location = New System.Drawing.Point(12, 130)
+        Me.UserNameLabel.Name = "UserNameLabel"
+        Me.UserNameLabel.Size = New System.Drawing.Size(228, 15)
+        Me.UserNameLabel.TabIndex = 11
+        Me.UserNameLabel.Text = "ឈ្មោះអ្នកប្រើប្រាស់ Teamworks"
         '
-        'FirstKeyTextBox
+        'UserNameTextBox
         '
-        Me.FirstKeyTextBox.Location = New System.Drawing.Point(258, 127)
-        Me.FirstKeyTextBox.MaxLength = 100
-        Me.FirstKeyTextBox.Name = "FirstKeyTextBox"
-        Me.FirstKeyTextBox.Size = New System.Drawing.Size(198, 20)
-        Me.FirstKeyTextBox.TabIndex = 12
+        Me.UserNameTextBox.Location = New System.Drawing.Point(258, 127)
+        Me.UserNameTextBox.MaxLength = 100
+        Me.UserNameTextBox.Name = "UserNameTextBox"
+        Me.UserNameTextBox.Size = New System.Drawing.Size(198, 20)
+        Me.UserNameTextBox.TabIndex = 12
         '
-        'SecondKeyTextBox
+        'PasswordTextBox
         '
-        Me.SecondKeyTextBox.Location = New System.Drawing.Point(258, 153)
-        Me.SecondKeyTextBox.MaxLength = 25
-        Me.SecondKeyTextBox.Name = "SecondKeyTextBox"
-        Me.SecondKeyTextBox.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
-        Me.SecondKeyTextBox.Size = New System.Drawing.Size(198, 20)
-        Me.SecondKeyTextBox.TabIndex = 14
+        Me.PasswordTextBox.Location = New System.Drawing.Point(258, 153)
+        Me.PasswordTextBox.MaxLength = 25
+        Me.PasswordTextBox.Name = "PasswordTextBox"
+        Me.PasswordTextBox.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.PasswordTextBox.Size = New System.Drawing.Size(198, 20)
+        Me.PasswordTextBox.TabIndex = 14
         '
-        'SecondKeyLabel
+        'PasswordLabel
         '
-        Me.SecondKeyLabel.Location = New System.Drawing.Point(12, 156)
-        Me.SecondKeyLabel.Name = "SecondKeyLabel"
-        Me.SecondKeyLabel.Size = New System.Drawing.Size(228, 15)
-        Me.SecondKeyLabel.TabIndex = 13
-        Me.SecondKeyLabel.Text = "ពាក្យសម្ងាត់ Teamworks"
+        Me.PasswordLabel.Location = New System.Drawing.Point(12, 156)
+        Me.PasswordLabel.Name = "PasswordLabel"
+        Me.PasswordLabel.Size = New System.Drawing.Size(228, 15)
+        Me.PasswordLabel.TabIndex = 13
+        Me.PasswordLabel.Text = "ពាក្យសម្ងាត់ Teamworks"
         '
         'SyncFreqLabel
         '
@@ -259,10 +259,10 @@ Partial Class SettingsForm
         Me.Controls.Add(Me.ResetButton)
         Me.Controls.Add(Me.SyncFreqComboBox)
         Me.Controls.Add(Me.SyncFreqLabel)
-        Me.Controls.Add(Me.SecondKeyTextBox)
-        Me.Controls.Add(Me.SecondKeyLabel)
-        Me.Controls.Add(Me.FirstKeyTextBox)
-        Me.Controls.Add(Me.FirstKeyLabel)
+        Me.Controls.Add(Me.PasswordTextBox)
+        Me.Controls.Add(Me.PasswordLabel)
+        Me.Controls.Add(Me.UserNameTextBox)
+        Me.Controls.Add(Me.UserNameLabel)
         Me.Controls.Add(Me.CancelButton)
         Me.Controls.Add(Me.SaveButton)
         Me.Controls.Add(Me.StoreNoteLabel)
@@ -299,10 +299,10 @@ Partial Class SettingsForm
     Friend WithEvents StoreNoteLabel As System.Windows.Forms.Label
     Friend WithEvents SaveButton As System.Windows.Forms.Button
     Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
-    Friend WithEvents FirstKeyLabel As System.Windows.Forms.Label
-    Friend WithEvents FirstKeyTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondKeyTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SecondKeyLabel As System.Windows.Forms.Label
+    Friend WithEvents UserNameLabel As System.Windows.Forms.Label
+    Friend WithEvents UserNameTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PasswordTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PasswordLabel As System.Windows.Forms.Label
     Friend WithEvents SyncFreqLabel As System.Windows.Forms.Label
     Friend WithEvents SyncFreqComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents ResetButton As System.Windows.Forms.Button

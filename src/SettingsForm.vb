@@ -55,11 +55,11 @@ Public Class SettingsForm
     Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
 
         'Check data
-        FirstKeyTextBox.Text = Trim(FirstKeyTextBox.Text)
-        SecondKeyTextBox.Text = Trim(SecondKeyTextBox.Text)
+        UserNameTextBox.Text = Trim(UserNameTextBox.Text)
+        PasswordTextBox.Text = Trim(PasswordTextBox.Text)
 
         ' The fields are trimmed first, so input that is only spaces counts as empty.
-        If FirstKeyTextBox.Text = "" Or SecondKeyTextBox.Text = "" Then
+        If UserNameTextBox.Text = "" Or PasswordTextBox.Text = "" Then
             MsgBox(Resources2.ឆ, MsgBoxStyle.Information, Resources2.ឈ)
             Exit Sub
         End If
@@ -67,10 +67,10 @@ Public Class SettingsForm
         'Save Settings
         My.Settings.StoreToDoItems = StoreToDoItemsCheckBox.Checked
 
-        My.Settings.TW1 = Convert.ToBase64String(Globals.ThisAddIn.ឬ(FirstKeyTextBox.Text))
-        My.Settings.TW2 = Convert.ToBase64String(Globals.ThisAddIn.ឬ(SecondKeyTextBox.Text))
+        My.Settings.TW1 = Convert.ToBase64String(Globals.ThisAddIn.ឬ(UserNameTextBox.Text))
+        My.Settings.TW2 = Convert.ToBase64String(Globals.ThisAddIn.ឬ(PasswordTextBox.Text))
         ' TW3 is TW1 followed by TW2.
-        My.Settings.TW3 = Convert.ToBase64String(Globals.ThisAddIn.ឬ(FirstKeyTextBox.Text)) & Convert.ToBase64String(Globals.ThisAddIn.ឬ(SecondKeyTextBox.Text))
+        My.Settings.TW3 = Convert.ToBase64String(Globals.ThisAddIn.ឬ(UserNameTextBox.Text)) & Convert.ToBase64String(Globals.ThisAddIn.ឬ(PasswordTextBox.Text))
 
         ' Saves the index that the Select Case in Load reads back.
         My.Settings.SyncFreqMins = SyncFreqComboBox.SelectedIndex

@@ -38,8 +38,8 @@ Public Class OptionsTests
     <Fact>
     Public Sub SaveRefusesBlankCredentials()
         WithOptions(Sub(form)
-                        form.FirstKeyTextBox.Text = "user"
-                        form.SecondKeyTextBox.Text = "   "
+                        form.UserNameTextBox.Text = "user"
+                        form.PasswordTextBox.Text = "   "
                         form.AlertsCheckBox.Checked = False
                         Assert.Equal({Resources2.ឈ}, Answer(Sub() form.SaveButton.PerformClick(), DialogResult.OK))
                         Assert.True(form.Visible)
@@ -53,8 +53,8 @@ Public Class OptionsTests
     <Fact>
     Public Sub SaveStoresEncryptedCredentialsAndChoices()
         WithOptions(Sub(form)
-                        form.FirstKeyTextBox.Text = " user "
-                        form.SecondKeyTextBox.Text = "secret"
+                        form.UserNameTextBox.Text = " user "
+                        form.PasswordTextBox.Text = "secret"
                         form.SyncFreqComboBox.SelectedIndex = 2
                         form.AlertsCheckBox.Checked = False
                         form.SaveButton.PerformClick()
@@ -75,8 +75,8 @@ Public Class OptionsTests
     <Fact>
     Public Sub CancelStoresNothing()
         WithOptions(Sub(form)
-                        form.FirstKeyTextBox.Text = "user"
-                        form.SecondKeyTextBox.Text = "secret"
+                        form.UserNameTextBox.Text = "user"
+                        form.PasswordTextBox.Text = "secret"
                         form.SyncFreqComboBox.SelectedIndex = 0
                         form.CancelButton.PerformClick()
                         Assert.True(form.Dismissed)

@@ -11,8 +11,8 @@ Public Class SyncTests
     Private Sub SaveOptions(ByVal user As String, ByVal password As String)
         AddIn.strLastMsg = ""
         WithOptions(Sub(form)
-                        form.FirstKeyTextBox.Text = user
-                        form.SecondKeyTextBox.Text = password
+                        form.UserNameTextBox.Text = user
+                        form.PasswordTextBox.Text = password
                         form.SaveButton.PerformClick()
                     End Sub)
         WaitForSync()
